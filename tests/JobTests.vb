@@ -1,7 +1,7 @@
 Public Class JobTests
 
     <Fact>
-    Sub J1_StartShowsTheSettingsFilesValues()
+    Sub StartShowsTheSettingsFilesValues()
         Dim shown As New List(Of Object)
         User.Run(Start("InputChannel=1", "Trigger=1", "ExposureTime=2000", "VideoOffsetCH1=-100",
                        "BinarizeModeCH1=1", "BinarizeThresholdCH1=77", "Width=320", "Height=240").Concat({
@@ -18,7 +18,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J2_GrabOneShowsAFrameAndItsTime()
+    Sub GrabOneShowsAFrameAndItsTime()
         Dim time As String = Nothing
         Dim pixels As Byte() = Nothing
         User.Run(Start("Width=64", "Height=48").Concat({
@@ -33,7 +33,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J3_GrabContinueGrabsUntilStop()
+    Sub GrabContinueGrabsUntilStop()
         Dim first As Byte() = Nothing
         Dim stopped As Date
         Dim states As New List(Of Object)
@@ -57,7 +57,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J4_CaptureSettingsReachTheBoard()
+    Sub CaptureSettingsReachTheBoard()
         Dim board As FVIL.Video.CFviVideoFVC05 = Nothing
         User.Run(Start("VideoOffsetCH0=5").Concat({
             Main(Sub(f)
@@ -72,7 +72,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J5_BinarizeReachesTheChannelAndTheNextGrab()
+    Sub BinarizeReachesTheChannelAndTheNextGrab()
         Dim board As FVIL.Video.CFviVideoFVC05 = Nothing
         Dim pixels As Byte() = Nothing
         User.Run(Start("InputChannel=1", "Width=64", "Height=48").Concat({
@@ -88,7 +88,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J6_ReloadShowsTheNewFilesValues()
+    Sub ReloadShowsTheNewFilesValues()
         Dim second As String = Ini("ExposureTime=777", "Width=32", "Height=16")
         Dim shown As New List(Of Object)
         User.Run(Start("ExposureTime=2000").Concat({
@@ -112,7 +112,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J7_SaveImageWritesTheViewsImage()
+    Sub SaveImageWritesTheViewsImage()
         Dim folder As String = IO.Path.GetTempPath()
         Dim png As String = IO.Path.Combine(folder, Guid.NewGuid().ToString() & ".png")
         Dim raw As String = IO.Path.ChangeExtension(png, ".raw")
@@ -133,7 +133,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J8_DisplaySizeSetsTheMagnification()
+    Sub DisplaySizeSetsTheMagnification()
         Dim mags As New List(Of Double)
         Dim fit As Double
         User.Run(Start("Width=64", "Height=32").Concat({
@@ -149,7 +149,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J9_AscopeTurnsTheOverlayOnAndOff()
+    Sub AscopeTurnsTheOverlayOnAndOff()
         Dim states As New List(Of Boolean)
         User.Run(Start().Concat({
             Main(Sub(f)
@@ -163,7 +163,7 @@ Public Class JobTests
     End Sub
 
     <Fact>
-    Sub J10_CloseClosesTheBoard()
+    Sub CloseClosesTheBoard()
         Dim board As FVIL.Video.CFviVideoFVC05 = Nothing
         User.Run(Start().Concat({Main(Sub(f) board = User.Board(f))}).ToArray())
         Assert.False(board.IsOpen())
