@@ -102,8 +102,6 @@ Public Class Form_FVC051CHSAMPLE
     End Sub
 
     Private Sub fnSetIniFile()
-        Dim browseInitDialog As Form_BROWSEINI = New Form_BROWSEINI
-
         ' ファイルパス取得
         m_strIniFilePath = ""
         ' The path is read from the default instance of Form_BROWSEINI, the same instance that was
@@ -455,12 +453,11 @@ Public Class Form_FVC051CHSAMPLE
 
             Catch ex As FVIL.CFviException
                 ' ライブラリから発行された例外の場合
-                Dim ex_lib As FVIL.CFviException = ex
                 'エラー処理
-                Dim msg As String = String.Format("ライブラリが例外を発行しました。code={0} func={1}", ex_lib.ErrorCode, ex_lib.Function)
+                Dim msg As String = String.Format("ライブラリが例外を発行しました。code={0} func={1}", ex.ErrorCode, ex.Function)
                 ' These two codes get an added hint to save in Raw format. All other codes show
                 ' only the code and function.
-                Select Case ex_lib.ErrorCode
+                Select Case ex.ErrorCode
                     Case 21, 12
                         ' 非対応オブジェクトの場合のメッセージ
                         msg &= vbCrLf & "サポートされていない画像オブジェクトです。"
